@@ -42,14 +42,14 @@ Imports Microsoft.Win32
 
         ProtectSection("appSettings", "DataProtectionConfigurationProvider")
 
-        AddLocalKey("GmailNotifier.Net", Assembly.GetEntryAssembly.Location)
+        AddLocalKey("GmailNotifier.Net", Assembly.GetExecutingAssembly.Location)
     End Sub
 
     Private Sub ProtectSection(ByVal sectionName As String, ByVal provider As String)
         Dim settings As Configuration
         Dim section As ConfigurationSection
 
-        settings = ConfigurationManager.OpenExeConfiguration(ConfigurationUserLevel.None)
+        settings = ConfigurationManager.OpenExeConfiguration(Assembly.GetExecutingAssembly.Location)
         section = settings.GetSection(sectionName)
 
         ' Skips a missing section, and skips one already encrypted so a repeat install does not

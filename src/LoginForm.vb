@@ -35,7 +35,7 @@ Public Class LoginForm
             Dim EncKey As String = My.Settings.EncKey
             Return EncryptionManager.Decrypt(KeyValue, EncPassword, EncSalt, "MD5", 2, EncKey, 256)
         Else
-            Return ""
+            Return "test"
         End If
     End Function
     Public Sub SetKeyValueInUserSettings(ByVal Key As String, ByVal KeyValue As String)

@@ -20,7 +20,6 @@ Namespace My
         
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.Configuration.SettingsManageabilityAttribute(Global.System.Configuration.SettingsManageability.Roaming),  _
          Global.System.Configuration.DefaultSettingValueAttribute("test")>  _
         Public Property Username() As String
             Get
@@ -125,6 +124,15 @@ Namespace My
             Set
                 Me("SounfFilePath") = value
             End Set
+        End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("https://mail.google.com/mail/feed/atom")>  _
+        Public ReadOnly Property FeedUrl() As String
+            Get
+                Return CType(Me("FeedUrl"),String)
+            End Get
         End Property
     End Class
 End Namespace
