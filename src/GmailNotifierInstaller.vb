@@ -61,12 +61,12 @@ Imports Microsoft.Win32
     End Sub
 
     Private Sub AddLocalKey(ByVal name As String, ByVal path As String)
-        Dim key As RegistryKey
         ' Opened writable under LocalMachine so the entry starts the tool for every user at logon;
         ' writing here needs administrator rights.
-        key = Registry.LocalMachine.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
-        ' SetValue overwrites an existing value of the same name, so reinstalling leaves one
-        ' entry.
-        key.SetValue(name, path)
+        Using key As RegistryKey = Registry.LocalMachine.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
+            ' SetValue overwrites an existing value of the same name, so reinstalling leaves one
+            ' entry.
+            key.SetValue(name, path)
+        End Using
     End Sub
 End Class

@@ -134,6 +134,7 @@ Public Class LoginForm
                     StartNotifier()
                 End If
             Else
+                TotalTries = 0
                 StartNotifier()
             End If
         Catch ex As Exception

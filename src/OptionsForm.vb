@@ -84,30 +84,30 @@ Public Class OptionsForm
 
     'Section to modify the local/current_user registry as per the user's option
     Private Sub AddLocalKey(ByVal name As String, ByVal path As String)
-        Dim regkey As Microsoft.Win32.RegistryKey
         ' Writing under the local machine hive usually needs administrator rights. Any failure
         ' here reaches the catch in btnUpdate_Click.
-        regkey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
-        regkey.SetValue(name, path)
+        Using regkey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
+            regkey.SetValue(name, path)
+        End Using
     End Sub
 
     Private Sub AddCurrentKey(ByVal name As String, ByVal path As String)
-        Dim regkey As Microsoft.Win32.RegistryKey
-        regkey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
-        regkey.SetValue(name, path)
+        Using regkey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
+            regkey.SetValue(name, path)
+        End Using
     End Sub
 
     Private Sub RemoveLocalKey(ByVal name As String)
-        Dim regkey As Microsoft.Win32.RegistryKey
-        regkey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
-        ' Passing False means no exception is raised when the value is already absent.
-        regkey.DeleteValue(name, False)
+        Using regkey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
+            ' Passing False means no exception is raised when the value is already absent.
+            regkey.DeleteValue(name, False)
+        End Using
     End Sub
 
     Private Sub RemoveCurrentKey(ByVal name As String)
-        Dim regkey As Microsoft.Win32.RegistryKey
-        regkey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
-        regkey.DeleteValue(name, False)
+        Using regkey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
+            regkey.DeleteValue(name, False)
+        End Using
     End Sub
 
 
@@ -130,6 +130,7 @@ Public Class OptionsForm
         Try
             Dim sound As New System.Media.SoundPlayer
             sound.SoundLocation = My.Settings.SounfFilePath
+            If sound.SoundLocation = "Play default sound" Then sound.Stream = My.Resources.notify
             sound.Load()
             sound.Play()
         Catch ex As Exception

@@ -42,14 +42,16 @@ Public Class LoginTests
     End Sub
 
     <Fact>
-    Public Sub WrongPasswordIsRefusedAndTheThirdTryGivesUp()
-        For Attempt As Integer = 1 To 2
+    Public Sub WrongPasswordIsRefusedAtEachOKAndTwoFailedChecksGiveUp()
+        For Attempt As Integer = 1 To 3
             Login("alice@example.com", "wrong")
             Assert.Equal("Unauthenticated user!", GmailNotifier.My.Forms.LoginForm.lblError.Text)
             Assert.True(GmailNotifier.My.Forms.LoginForm.Visible)
         Next
-        Login("alice@example.com", "wrong")
-        Assert.Equal("Error! check username/password/internet connection.", MainApplication.AppIcon.Text)
+        Login("alice@example.com", "alice-password")
+        Assert.True(WaitFor(Function() MainApplication.AllEmailsProcessed And MainApplication.ContinousTimer.Enabled))
+        File.WriteAllText(Mailbox, File.ReadAllText(Mailbox).Replace("alice-password", "changed"))
+        Assert.True(WaitFor(Function() MainApplication.AppIcon.Text = "Error! check username/password/internet connection."))
         Assert.False(GmailNotifier.My.Forms.LoginForm.Visible)
     End Sub
 
