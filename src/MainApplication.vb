@@ -89,12 +89,10 @@ Module MainApplication
         NotifierShown = True
     End Sub
 
-    ' "Show message for": once the shown popup has faded in, it is switched to closing and the next
-    ' one comes.
+    ' "Show message for": once the shown popup has faded in, its own timer's next tick, brought
+    ' forward here, switches it to closing, and the next one comes.
     Private Sub breakTimer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles breakTimer.Tick
         If NotifierShown AndAlso Notifier.LoadingCompleted Then
-            Notifier.IsVisible = False
-            Notifier.IsClosing = True
             Notifier.myTimer.Interval = 29
             NotifierShown = False
             If EmailsProcessedCount < EmailsToShow.Count Then

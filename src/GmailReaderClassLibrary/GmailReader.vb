@@ -7,12 +7,8 @@ Imports System.Xml
 Public Class GmailMessage
     Public Title As String
     Public Summary As String
-    Public Link As String
-    Public Modified As String
-    Public Issued As String
     Public Id As String
     Public AuthorName As String
-    Public AuthorEmail As String
 End Class
 
 ''' <summary>
@@ -38,12 +34,8 @@ Public Class GmailReader
             Dim Message As New GmailMessage
             Message.Title = Entry.SelectSingleNode("atom:title", Atom).InnerText
             Message.Summary = Entry.SelectSingleNode("atom:summary", Atom).InnerText
-            Message.Link = Entry.SelectSingleNode("atom:link", Atom).Attributes("href").Value
-            Message.Modified = Entry.SelectSingleNode("atom:modified", Atom).InnerText
-            Message.Issued = Entry.SelectSingleNode("atom:issued", Atom).InnerText
             Message.Id = Entry.SelectSingleNode("atom:id", Atom).InnerText
             Message.AuthorName = Entry.SelectSingleNode("atom:author/atom:name", Atom).InnerText
-            Message.AuthorEmail = Entry.SelectSingleNode("atom:author/atom:email", Atom).InnerText
             Messages.Add(Message)
         Next
     End Sub
