@@ -11,7 +11,7 @@ Public Class LoginForm
     Public Shared Username As String = ""
     Public Shared Password As String = ""
     Private Shared RememberMe As Boolean = False
-    Private Sub MainForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub LoginForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Left = (WorkingArea.Size.Width / 2) - (Me.Width / 2)
         Me.Top = (WorkingArea.Size.Height / 2) - (Me.Height / 2)
         SavedCredentailsFound = CheckSavedUserCredentials()

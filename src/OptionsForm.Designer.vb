@@ -29,7 +29,7 @@ Partial Class OptionsForm
         Me.lblCheckEmail = New System.Windows.Forms.Label
         Me.cmbBoxMinutes = New System.Windows.Forms.ComboBox
         Me.lblMins = New System.Windows.Forms.Label
-        Me.lblMilliSecs = New System.Windows.Forms.Label
+        Me.lblSecs = New System.Windows.Forms.Label
         Me.cmbBoxSeconds = New System.Windows.Forms.ComboBox
         Me.lblShowMsgFor = New System.Windows.Forms.Label
         Me.OpenSoundFileDialog = New System.Windows.Forms.OpenFileDialog
@@ -101,14 +101,14 @@ Partial Class OptionsForm
         Me.lblMins.TabIndex = 2
         Me.lblMins.Text = "Minute(s)"
         '
-        'lblMilliSecs
+        'lblSecs
         '
-        Me.lblMilliSecs.AutoSize = True
-        Me.lblMilliSecs.Location = New System.Drawing.Point(205, 94)
-        Me.lblMilliSecs.Name = "lblMilliSecs"
-        Me.lblMilliSecs.Size = New System.Drawing.Size(55, 13)
-        Me.lblMilliSecs.TabIndex = 4
-        Me.lblMilliSecs.Text = "Second(s)"
+        Me.lblSecs.AutoSize = True
+        Me.lblSecs.Location = New System.Drawing.Point(205, 94)
+        Me.lblSecs.Name = "lblSecs"
+        Me.lblSecs.Size = New System.Drawing.Size(55, 13)
+        Me.lblSecs.TabIndex = 4
+        Me.lblSecs.Text = "Second(s)"
         '
         'cmbBoxSeconds
         '
@@ -199,7 +199,7 @@ Partial Class OptionsForm
         Me.Panel2.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.Panel2.Controls.Add(Me.cmbBoxStartup)
         Me.Panel2.Controls.Add(Me.lblCheckEmail)
-        Me.Panel2.Controls.Add(Me.lblMilliSecs)
+        Me.Panel2.Controls.Add(Me.lblSecs)
         Me.Panel2.Controls.Add(Me.cmbBoxMinutes)
         Me.Panel2.Controls.Add(Me.cmbBoxSeconds)
         Me.Panel2.Controls.Add(Me.lblMins)
@@ -237,7 +237,7 @@ Partial Class OptionsForm
     Friend WithEvents lblCheckEmail As System.Windows.Forms.Label
     Friend WithEvents cmbBoxMinutes As System.Windows.Forms.ComboBox
     Friend WithEvents lblMins As System.Windows.Forms.Label
-    Friend WithEvents lblMilliSecs As System.Windows.Forms.Label
+    Friend WithEvents lblSecs As System.Windows.Forms.Label
     Friend WithEvents cmbBoxSeconds As System.Windows.Forms.ComboBox
     Friend WithEvents lblShowMsgFor As System.Windows.Forms.Label
     Friend WithEvents OpenSoundFileDialog As System.Windows.Forms.OpenFileDialog

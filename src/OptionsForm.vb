@@ -122,7 +122,7 @@ Public Class OptionsForm
 
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBrowse.Click
+    Private Sub btnBrowse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBrowse.Click
         OpenSoundFileDialog.ShowDialog()
     End Sub
 
@@ -138,7 +138,7 @@ Public Class OptionsForm
         End Try
     End Sub
 
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDefault.Click
+    Private Sub btnDefault_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDefault.Click
         ' This text matches the designer's initial text box value.
         My.Settings.SounfFilePath = "Play default sound"
         txtSoundFilename.Text = "Play default sound"
