@@ -34,7 +34,7 @@ Partial Class LoginForm
         Me.btnCancel = New System.Windows.Forms.Button
         Me.btnOK = New System.Windows.Forms.Button
         Me.lblError = New System.Windows.Forms.Label
-        Me.startContinousTimer = New System.Windows.Forms.Timer(Me.components)
+        Me.startContinuousTimer = New System.Windows.Forms.Timer(Me.components)
         CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
@@ -175,5 +175,5 @@ Partial Class LoginForm
     Friend WithEvents btnCancel As System.Windows.Forms.Button
     Friend WithEvents btnOK As System.Windows.Forms.Button
     Friend WithEvents lblError As System.Windows.Forms.Label
-    Friend WithEvents startContinousTimer As System.Windows.Forms.Timer
+    Friend WithEvents startContinuousTimer As System.Windows.Forms.Timer
 End Class

@@ -5,7 +5,7 @@ Imports System.Threading
 Public Class LoginForm
     Dim CloseDownNotifierThread As Thread
     Shared TotalTries As Integer = 0
-    Public Shared SavedCredentailsFound As Boolean = False
+    Public Shared SavedCredentialsFound As Boolean = False
     Dim passwordManager As New RandomPassword
     Dim encManager As New EncryptionManager
     Public Shared Username As String = ""
@@ -14,7 +14,7 @@ Public Class LoginForm
     Private Sub LoginForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Left = (WorkingArea.Size.Width / 2) - (Me.Width / 2)
         Me.Top = (WorkingArea.Size.Height / 2) - (Me.Height / 2)
-        SavedCredentailsFound = CheckSavedUserCredentials()
+        SavedCredentialsFound = CheckSavedUserCredentials()
     End Sub
     Public Function GetKeyValueFromUserSettings(ByVal Key As String) As String
         Dim KeyValue As String = ""
@@ -110,8 +110,8 @@ Public Class LoginForm
     End Sub
     Private Sub CloseDownCurrentNotifier()
         MainApplication.breakTimer.Enabled = False
-        startContinousTimer.Enabled = False
-        MainApplication.ContinousTimer.Enabled = False
+        startContinuousTimer.Enabled = False
+        MainApplication.ContinuousTimer.Enabled = False
         TotalTries = 0
         MainApplication.ClearOldEmailList()
     End Sub
@@ -128,7 +128,7 @@ Public Class LoginForm
         Try
             Me.Hide()
             SetUserCredentials()
-            If MainApplication.breakTimer.Enabled Or MainApplication.ContinousTimer.Enabled Then
+            If MainApplication.breakTimer.Enabled Or MainApplication.ContinuousTimer.Enabled Then
                 CloseDownCurrentNotifier()
                 If MainApplication.CreateNewNotifier() Then
                     StartNotifier()
@@ -140,11 +140,11 @@ Public Class LoginForm
         Catch ex As Exception
             lblError.Location = New Point(lblError.Location.X, lblError.Location.Y - 8)
             lblError.Text = "Error in application, please contact helpdesk@alertdesk.example"
-            ClearCredentails()
+            ClearCredentials()
             MessageBox.Show(ex.Message & vbCrLf & ex.StackTrace)
         End Try
     End Sub
-    Private Sub ClearCredentails()
+    Private Sub ClearCredentials()
         cmbUsername.Select()
         cmbUsername.Text = ""
         txtPassword.Text = ""
@@ -164,7 +164,7 @@ Public Class LoginForm
                 MainApplication.ShowEmailsInNotifier()
                 SaveUserCredentials()
                 MainApplication.breakTimer.Start()
-                startContinousTimer.Start()
+                startContinuousTimer.Start()
                 TotalTries = 0
             Else
                 Me.Hide()
@@ -184,17 +184,17 @@ Public Class LoginForm
                 lblError.Text = "Error in application, please contact helpdesk@alertdesk-net.example"
                 MessageBox.Show(ex.Message & vbCrLf & ex.StackTrace)
             End If
-            ClearCredentails()
+            ClearCredentials()
         End Try
     End Sub
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
         Me.Close()
     End Sub
-    Private Sub startContinousTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles startContinousTimer.Tick
+    Private Sub startContinuousTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles startContinuousTimer.Tick
         If MainApplication.AllEmailsProcessed Then
-            MainApplication.ContinousTimer.Enabled = True
-            MainApplication.ContinousTimer.Start()
-            startContinousTimer.Stop()
+            MainApplication.ContinuousTimer.Enabled = True
+            MainApplication.ContinuousTimer.Start()
+            startContinuousTimer.Stop()
         End If
     End Sub
 End Class

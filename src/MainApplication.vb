@@ -13,7 +13,7 @@ Module MainApplication
     Public MailIcon As Icon
     Public AppIcon As New NotifyIcon
     Public WithEvents breakTimer As New Timer
-    Public WithEvents ContinousTimer As New Timer
+    Public WithEvents ContinuousTimer As New Timer
 
     Private Reader As New GmailReader
     Private OldEmailList As New List(Of String)
@@ -29,10 +29,10 @@ Module MainApplication
         AppIcon.ContextMenu = New ContextMenu(New MenuItem() {New MenuItem("Options", AddressOf Options_Click), New MenuItem("Exit", AddressOf Exit_Click)})
         AppIcon.Visible = True
         ' The settings keep list indexes, as OptionsForm.UpdateEmailInterval saves them.
-        ContinousTimer.Interval = My.Resources.Interval.Split(",")(My.Settings.CheckMailInterval)
+        ContinuousTimer.Interval = My.Resources.Interval.Split(",")(My.Settings.CheckMailInterval)
         breakTimer.Interval = My.Resources.ShowMsgInterval.Split(",")(My.Settings.ShowMessageForSeconds)
         LoginForm.Show()
-        If LoginForm.SavedCredentailsFound Then
+        If LoginForm.SavedCredentialsFound Then
             LoginForm.btnOK.PerformClick()
         End If
         Application.Run()
@@ -104,7 +104,7 @@ Module MainApplication
     End Sub
 
     ' "Check email every": the feed is read again as at login; only messages not shown before pop up.
-    Private Sub ContinousTimer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles ContinousTimer.Tick
+    Private Sub ContinuousTimer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles ContinuousTimer.Tick
         LoginForm.StartNotifier()
     End Sub
 

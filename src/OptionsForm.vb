@@ -72,7 +72,7 @@ Public Class OptionsForm
         LoginForm.SetKeyValueInAppSettings("CheckMailInterval", cmbBoxMinutes.SelectedIndex.ToString)
         ' Intervals is read at the same index as the minutes list, so the resource's comma list
         ' must match those items in count and order.
-        MainApplication.ContinousTimer.Interval = Intervals(cmbBoxMinutes.SelectedIndex.ToString)
+        MainApplication.ContinuousTimer.Interval = Intervals(cmbBoxMinutes.SelectedIndex.ToString)
         LoginForm.SetKeyValueInAppSettings("ShowMessageForSeconds", cmbBoxSeconds.SelectedIndex.ToString)
         ' Same rule as above: the seconds resource list lines up item for item with the seconds
         ' combo box.

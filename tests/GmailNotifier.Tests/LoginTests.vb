@@ -7,7 +7,7 @@ Public Class LoginTests
         Dim Menu As String = ""
         RunProgram(Function()
                        LoginShown = GmailNotifier.My.Forms.LoginForm.Visible
-                       Remembered = LoginForm.SavedCredentailsFound Or GmailNotifier.My.Forms.LoginForm.chkBoxPassword.Checked
+                       Remembered = LoginForm.SavedCredentialsFound Or GmailNotifier.My.Forms.LoginForm.chkBoxPassword.Checked
                        Menu = String.Join(",", MainApplication.AppIcon.ContextMenu.MenuItems.Cast(Of MenuItem).Select(Function(Item) Item.Text))
                        Return MainApplication.AppIcon.Visible
                    End Function)
@@ -49,7 +49,7 @@ Public Class LoginTests
             Assert.True(GmailNotifier.My.Forms.LoginForm.Visible)
         Next
         Login("alice@example.com", "alice-password")
-        Assert.True(WaitFor(Function() MainApplication.AllEmailsProcessed And MainApplication.ContinousTimer.Enabled))
+        Assert.True(WaitFor(Function() MainApplication.AllEmailsProcessed And MainApplication.ContinuousTimer.Enabled))
         File.WriteAllText(Mailbox, File.ReadAllText(Mailbox).Replace("alice-password", "changed"))
         Assert.True(WaitFor(Function() MainApplication.AppIcon.Text = "Error! check username/password/internet connection."))
         Assert.False(GmailNotifier.My.Forms.LoginForm.Visible)
@@ -69,14 +69,14 @@ Public Class LoginTests
         Assert.DoesNotContain("alice", GmailNotifier.My.Settings.Username & GmailNotifier.My.Settings.Password)
         Using NextStart As New LoginForm
             NextStart.Show()
-            Assert.True(LoginForm.SavedCredentailsFound)
+            Assert.True(LoginForm.SavedCredentialsFound)
             Assert.Equal("alice@example.com", NextStart.cmbUsername.Text)
             Assert.Equal("alice-password", NextStart.txtPassword.Text)
         End Using
         Login("alice@example.com", "alice-password", False)
         Using NextStart As New LoginForm
             NextStart.Show()
-            Assert.False(LoginForm.SavedCredentailsFound)
+            Assert.False(LoginForm.SavedCredentialsFound)
             Assert.Equal("", NextStart.cmbUsername.Text)
         End Using
     End Sub
@@ -84,11 +84,11 @@ Public Class LoginTests
     <Fact>
     Public Sub PeriodicCheckShowsOnlyMailNotShownBefore()
         Login("alice@example.com", "alice-password")
-        Assert.True(WaitFor(Function() MainApplication.AllEmailsProcessed And MainApplication.ContinousTimer.Enabled))
+        Assert.True(WaitFor(Function() MainApplication.AllEmailsProcessed And MainApplication.ContinuousTimer.Enabled))
         File.AppendAllText(Mailbox, "mail|alice@example.com|4|Erin Lee|erin@example.com|2026-12-15T10:05:00Z|Train tickets|Booked." & vbLf)
         Assert.True(WaitFor(Function() Popups.Count = 3 And MainApplication.AllEmailsProcessed))
         Assert.Equal("1 of 1|Erin Lee|Train tickets|Booked.", Popups(2))
-        Assert.False(WaitFor(Function() Popups.Count > 3 Or Not MainApplication.ContinousTimer.Enabled, 3))
+        Assert.False(WaitFor(Function() Popups.Count > 3 Or Not MainApplication.ContinuousTimer.Enabled, 3))
     End Sub
 
     <Fact>

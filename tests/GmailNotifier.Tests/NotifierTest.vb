@@ -36,12 +36,12 @@ Public MustInherit Class NotifierTest
         GmailNotifier.My.Settings("FeedUrl") = FeedUrl
         GetType(LoginForm).GetField("TotalTries", BindingFlags.NonPublic Or BindingFlags.Static).SetValue(Nothing, 0)
         MainApplication.breakTimer.Interval = 100
-        MainApplication.ContinousTimer.Interval = 300
+        MainApplication.ContinuousTimer.Interval = 300
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
         MainApplication.breakTimer.Stop()
-        MainApplication.ContinousTimer.Stop()
+        MainApplication.ContinuousTimer.Stop()
         For Each OpenForm As Form In Application.OpenForms.Cast(Of Form).ToList
             OpenForm.Dispose()
         Next

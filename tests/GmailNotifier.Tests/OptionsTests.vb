@@ -15,13 +15,13 @@ Public Class OptionsTests
         Options.cmbBoxSeconds.SelectedIndex = 4
         ClosingMessageBoxes(AddressOf Options.btnUpdate.PerformClick)
         Assert.True(Options.IsDisposed)
-        Assert.Equal(300000, MainApplication.ContinousTimer.Interval)
+        Assert.Equal(300000, MainApplication.ContinuousTimer.Interval)
         Assert.Equal(3000, MainApplication.breakTimer.Interval)
-        MainApplication.ContinousTimer.Interval = 100
+        MainApplication.ContinuousTimer.Interval = 100
         MainApplication.breakTimer.Interval = 100
         GmailNotifier.My.Settings.Reload()
         RunProgram(Function() True)
-        Assert.Equal(300000, MainApplication.ContinousTimer.Interval)
+        Assert.Equal(300000, MainApplication.ContinuousTimer.Interval)
         Assert.Equal(3000, MainApplication.breakTimer.Interval)
         GmailNotifier.My.Forms.OptionsForm.Show()
         Assert.Equal("5", GmailNotifier.My.Forms.OptionsForm.cmbBoxMinutes.Text)
