@@ -30,10 +30,7 @@ Public Class LoginForm
             KeyValue = My.Settings.EncKey
         End If
         If KeyValue <> "test" Then
-            Dim EncPassword As String = My.Settings.EncPassword
-            Dim EncSalt As String = My.Settings.EncSalt
-            Dim EncKey As String = My.Settings.EncKey
-            Return EncryptionManager.Decrypt(KeyValue, EncPassword, EncSalt, "MD5", 2, EncKey, 256)
+            Return EncryptionManager.Decrypt(KeyValue, My.Settings.EncPassword, My.Settings.EncSalt, "MD5", 2, My.Settings.EncKey, 256)
         Else
             Return "test"
         End If
@@ -42,10 +39,7 @@ Public Class LoginForm
         If My.Settings.EncPassword = "test" Then
             SetEncryptionAppSettings()
         End If
-        Dim EncPassword As String = My.Settings.EncPassword
-        Dim EncSalt As String = My.Settings.EncSalt
-        Dim EncKey As String = My.Settings.EncKey
-        Dim EncKeyValue As String = EncryptionManager.Encrypt(KeyValue, EncPassword, EncSalt, "MD5", 2, EncKey, 256)
+        Dim EncKeyValue As String = EncryptionManager.Encrypt(KeyValue, My.Settings.EncPassword, My.Settings.EncSalt, "MD5", 2, My.Settings.EncKey, 256)
         If Key = "Username" Then
             My.Settings.Username = EncKeyValue
         ElseIf Key = "Password" Then

@@ -50,21 +50,17 @@ Public Class OptionsForm
             ' The form closes only on success and stays open after an error.
             Me.Close()
         Catch ex As Exception
-            MessageBox.Show("Following error occurred in updating registry" + Chr(13) + Chr(13) + ex.Message + Chr(13) + Chr(13) + "please run this application as administrator" + Chr(13) + "or report us at admin@notifier.example")
+            MessageBox.Show("Following error occurred in updating registry" + vbCr + vbCr + ex.Message + vbCr + vbCr + "please run this application as administrator" + vbCr + "or report us at admin@notifier.example")
         End Try
     End Sub
 
     'Checks the current value of interval before showing 
     'the email options and updates accordingly
     Private Sub CheckUpdateEmailInterval()
-        Dim vCheckMailInterval As String = ""
-        Dim vShowMessageSeconds As String = ""
-        vCheckMailInterval = LoginForm.GetKeyValueFromAppSettings("CheckMailInterval")
         ' The stored setting is the list index, not minutes, so it must stay within the item
         ' count. The string converts implicitly to an integer.
-        cmbBoxMinutes.SelectedIndex = vCheckMailInterval
-        vShowMessageSeconds = LoginForm.GetKeyValueFromAppSettings("ShowMessageForSeconds")
-        cmbBoxSeconds.SelectedIndex = vShowMessageSeconds
+        cmbBoxMinutes.SelectedIndex = LoginForm.GetKeyValueFromAppSettings("CheckMailInterval")
+        cmbBoxSeconds.SelectedIndex = LoginForm.GetKeyValueFromAppSettings("ShowMessageForSeconds")
     End Sub
 
     'Updates the values in config file when update button clicked
@@ -72,11 +68,11 @@ Public Class OptionsForm
         LoginForm.SetKeyValueInAppSettings("CheckMailInterval", cmbBoxMinutes.SelectedIndex.ToString)
         ' Intervals is read at the same index as the minutes list, so the resource's comma list
         ' must match those items in count and order.
-        MainApplication.ContinuousTimer.Interval = Intervals(cmbBoxMinutes.SelectedIndex.ToString)
+        MainApplication.ContinuousTimer.Interval = Intervals(cmbBoxMinutes.SelectedIndex)
         LoginForm.SetKeyValueInAppSettings("ShowMessageForSeconds", cmbBoxSeconds.SelectedIndex.ToString)
         ' Same rule as above: the seconds resource list lines up item for item with the seconds
         ' combo box.
-        MainApplication.breakTimer.Interval = ShowMessageForSeconds(cmbBoxSeconds.SelectedIndex.ToString)
+        MainApplication.breakTimer.Interval = ShowMessageForSeconds(cmbBoxSeconds.SelectedIndex)
     End Sub
 
     Private Sub chkBoxLogin_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
